@@ -81,7 +81,7 @@ errCatch:
             m_errorState = YSUtil_GetHelpForControl(m_langStrings, 21)
         ElseIf chkSaveBySubject.CheckState = CheckState.Checked And txtSaveBySubject.Text = "" Then
             m_errorState = YSUtil_GetHelpForControl(m_langStrings, 22)
-        ElseIf chkSaveByFrom.CheckState = CheckState.Checked And txtSaveByFrom.Text = "" Then
+        ElseIf chkSaveByAccountName.CheckState = CheckState.Checked And txtSaveByAccountName.Text = "" Then
             m_errorState = YSUtil_GetHelpForControl(m_langStrings, 44)
         ElseIf chkSaveByFrom.CheckState = CheckState.Checked And txtSaveByFrom.Text = "" Then
             m_errorState = YSUtil_GetHelpForControl(m_langStrings, 36)
@@ -755,7 +755,7 @@ errCatch:
     End Sub
 
 
-    Private Sub cmdSelectAddress_MouseMove(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs)
+    Private Sub cmdSelectAddress_MouseMove(ByVal eventSender As Object, ByVal eventArgs As System.Windows.Forms.MouseEventArgs) Handles cmdSelectAddress.MouseMove
         HandleMouseMove((cmdSelectAddress.Name))
 
     End Sub

@@ -32,6 +32,7 @@ Public MustInherit Class PageTestBase
 
     Protected ReadOnly Host As New RecordingHost
     Protected DialogTitle As String
+    Protected DialogText As String
     Private ReadOnly m_forms As New List(Of Form)
 
     Protected Shared ReadOnly Property AppTitle() As String
@@ -65,6 +66,17 @@ Public MustInherit Class PageTestBase
     End Function
 
     ''' <summary>
+    ''' Moves the real pointer onto the control, offset from its left edge, and lets the page see it.
+    ''' </summary>
+    Protected Shared Sub PointAt(ByVal target As Control, ByVal offset As Integer)
+        Cursor.Position = target.PointToScreen(New Drawing.Point(offset, target.Height \ 2))
+        For i As Integer = 1 To 10
+            Threading.Thread.Sleep(10)
+            Application.DoEvents()
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Answers the next modal dialog as a person would: types into its text box, if it has one,
     ''' and presses OK or Cancel. DialogTitle then holds the dialog's title.
     ''' </summary>
@@ -76,6 +88,8 @@ Public MustInherit Class PageTestBase
                     If dialog.Modal Then
                         timer.Stop()
                         DialogTitle = dialog.Text
+                        ' Mono's message box draws its text itself and keeps it in this field.
+                        DialogText = CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)?.GetValue(dialog))
                         For Each box As TextBox In dialog.Controls.OfType(Of TextBox)()
                             box.Text = typed
                         Next

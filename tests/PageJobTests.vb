@@ -63,7 +63,35 @@ Public Class PageJobTests
         Assert.Equal("Type the text for the subject rule, or uncheck it.", Host.LastError)
         Find(Of TextBox)(page, "txtSaveBySubject").Text = "news"
         Find(Of CheckBox)(page, "chkSaveBySentOnBehalfOf").CheckState = CheckState.Checked
+        Find(Of CheckBox)(page, "chkSaveByFrom").CheckState = CheckState.Checked
+        Find(Of CheckBox)(page, "chkSaveByAccountName").CheckState = CheckState.Checked
+        Assert.Equal("Type the text for the account name rule, or uncheck it.", Host.LastError)
+        Find(Of TextBox)(page, "txtSaveByAccountName").Text = "work"
+        Assert.Equal("Type the text for the From rule, or uncheck it.", Host.LastError)
+        Find(Of TextBox)(page, "txtSaveByFrom").Text = "bob"
         Assert.Equal("Type the text for the Sent On Behalf Of rule, or uncheck it.", Host.LastError)
+    End Sub
+
+    <Fact>
+    Public Sub J4_HotHelp_SendsEachControlsHelpOnce_UntilReset()
+        Dim page As UC1 = OpenPage()
+        Dim allEmails As RadioButton = Find(Of RadioButton)(page, "optFilteringRuleAll")
+        Dim sent As Integer
+
+        PointAt(allEmails, 10)
+        Assert.Equal({"Sends a copy of every message you send.", "Choose at least one recipient for the copies."}, Host.HotHelps.Last())
+        sent = Host.HotHelps.Count
+        PointAt(allEmails, 20)
+        Assert.Equal(sent, Host.HotHelps.Count)
+        page.ResetHotHelp()
+        PointAt(allEmails, 10)
+        Assert.Equal(sent + 1, Host.HotHelps.Count)
+
+        PointAt(Find(Of Button)(page, "cmdSelectAddress"), 10)
+        Assert.Equal("Opens the address book to choose who gets a copy of your messages.", Host.HotHelps.Last()(0))
+        page.SendPropMessage("ResetHelpText")
+        PointAt(Find(Of Button)(page, "cmdSelectAddress"), 20)
+        Assert.Equal(sent + 3, Host.HotHelps.Count)
     End Sub
 
     <Fact>
@@ -138,6 +166,27 @@ Public Class PageJobTests
         Assert.Equal("ok", page.SendPropMessage("AnythingElse"))
         SaveSetting(AppTitle, "AlwaysBCC", "ToDisplay", "Ann Lee")
         Assert.Equal("ok", page.SendPropMessage("ModuleConfiguredCorrectly"))
+    End Sub
+
+    <Fact>
+    Public Sub J9_Enabled_FollowsTheHost_AndWarnsWhileNotConfigured()
+        SaveSetting(AppTitle, "AlwaysBCC", "AllEmail", "True")
+        SaveSetting(AppTitle, "AlwaysBCC", "To", "ann@example.com")
+        Dim page As UC1 = OpenPage()
+        Dim api As ElnetoInterfaceEngine.IModulePropAPI = page
+
+        AnswerNextDialog("", True)
+        api.Enabled = False
+        Assert.False(Find(Of GroupBox)(page, "frmTo").Enabled Or Find(Of GroupBox)(page, "frmFilteringRules").Enabled)
+        api.Enabled = True
+        Assert.True(Find(Of GroupBox)(page, "frmTo").Enabled And Find(Of GroupBox)(page, "frmFilteringRules").Enabled)
+        Assert.Null(DialogTitle)
+
+        DeleteSetting(AppTitle, "AlwaysBCC", "To")
+        api.Enabled = True
+        Assert.Equal("Module not configured", DialogTitle)
+        Assert.Equal("The Always BCC module has no recipient yet, so it sends no copies." & vbCrLf &
+                     "Choose a recipient with the To... button, then apply.", DialogText)
     End Sub
 
 End Class
