@@ -33,7 +33,7 @@ Public MustInherit Class PageTestBase
     Protected ReadOnly Host As New RecordingHost
     Protected DialogTitle As String
     Protected DialogText As String
-    Private ReadOnly m_forms As New List(Of Form)
+    Private m_form As Form
 
     Protected Shared ReadOnly Property AppTitle() As String
         Get
@@ -51,12 +51,11 @@ Public MustInherit Class PageTestBase
 
     Protected Function OpenPage(Optional ByVal beforeLoad As Action(Of AlwaysBCCProp.UC1) = Nothing) As AlwaysBCCProp.UC1
         Dim page As New AlwaysBCCProp.UC1
-        Dim form As New Form With {.Width = 560, .Height = 480}
+        m_form = New Form With {.Width = 560, .Height = 480}
         page.SetHost(Host)
         If beforeLoad IsNot Nothing Then beforeLoad(page)
-        form.Controls.Add(page)
-        m_forms.Add(form)
-        form.Show()
+        m_form.Controls.Add(page)
+        m_form.Show()
         Application.DoEvents()
         Return page
     End Function
@@ -78,7 +77,7 @@ Public MustInherit Class PageTestBase
 
     ''' <summary>
     ''' Answers the next modal dialog as a person would: types into its text box, if it has one,
-    ''' and presses OK or Cancel. DialogTitle then holds the dialog's title.
+    ''' and presses OK or Cancel. DialogTitle and DialogText then hold what it showed.
     ''' </summary>
     Protected Sub AnswerNextDialog(ByVal typed As String, ByVal accept As Boolean)
         Dim timer As New Timer With {.Interval = 100}
@@ -102,9 +101,7 @@ Public MustInherit Class PageTestBase
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each form As Form In m_forms
-            form.Dispose()
-        Next
+        m_form?.Dispose()
     End Sub
 
 End Class
