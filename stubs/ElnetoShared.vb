@@ -8,11 +8,12 @@ Public Module ElnetoShared
 
         strings = New Dictionary(Of String, String)
         For Each line As String In File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Language.ini"))
+            Dim equalsAt As Integer = line.IndexOf("=")
             If line.StartsWith("[") Then
                 inSection = (line.Trim() = "[" & section & "]")
-            ElseIf inSection And line.Contains("=") Then
+            ElseIf inSection And equalsAt >= 0 Then
                 ' The value keeps its spaces, since callers join strings around other words.
-                strings(line.Substring(0, line.IndexOf("=")).Trim()) = line.Substring(line.IndexOf("=") + 1)
+                strings(line.Substring(0, equalsAt).Trim()) = line.Substring(equalsAt + 1)
             End If
         Next
 

@@ -16,9 +16,9 @@ Namespace Redemption
             If typed.Trim() = "" Then Return Nothing
             For Each part As String In typed.Split(";"c)
                 Dim entry As String = part.Trim()
+                If entry = "" Then Continue For
                 Dim nameEnd As Integer = entry.LastIndexOf("<")
                 Dim recipient As New SafeRecipient
-                If entry = "" Then Continue For
                 If nameEnd >= 0 And entry.EndsWith(">") Then
                     recipient.Name = entry.Substring(0, nameEnd).Trim()
                     recipient.Address = entry.Substring(nameEnd + 1, entry.Length - nameEnd - 2).Trim()
