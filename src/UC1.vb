@@ -101,7 +101,8 @@ errCatch:
     ''' <summary>
     ''' Appends picked recipients to what is already there. Text holds display names and Tag holds
     ''' addresses, both joined by "; " in the same order. For example, Text "A" with Tag "a1", plus
-    ''' a pick named "B" with address "b1", gives Text "A; B" and Tag "a1; b1".
+    ''' a pick named "B" with address "b1", gives Text "A; B" and Tag "a1; b1". Typed text has no
+    ''' Tag, so it is kept as its own addresses, as Apply saves it.
     ''' </summary>
     Private Sub cmdSelectAddress_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSelectAddress.Click
 
@@ -129,7 +130,7 @@ errCatch:
                 ' cancelled pick leaves the box unchanged.
                 If safeRcpts.Count > 0 Then
                     result = txtTo.Text
-                    resultAddresses = txtTo.Tag
+                    resultAddresses = IIf(Trim(txtTo.Tag) = "", txtTo.Text, txtTo.Tag)
                 End If
                 'add recipients to To:
                 For ctr = 1 To safeRcpts.Count

@@ -112,6 +112,9 @@ Public Class PageJobTests
 
         toBox.Text = "dan@example.com"
         Assert.Equal("", toBox.Tag)
+        AnswerNextDialog("Eve <eve@example.com>", True)
+        Find(Of Button)(page, "cmdSelectAddress").PerformClick()
+        Assert.Equal("dan@example.com; eve@example.com", toBox.Tag)
     End Sub
 
     <Fact>
