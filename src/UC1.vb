@@ -450,7 +450,7 @@ errCatch:
     '               CONTROL GENERAL EVENTS AND FUNCTIONS
     ' ============================================================
 
-    Private Sub UserControl_Show() Handles Me.Load
+    Private Sub UserControl_Load() Handles Me.Load
 
         ' Order matters. Language strings must be loaded before the captions, help texts and error
         ' state that read them. LoadValues runs with m_initializing True, so its changes neither
