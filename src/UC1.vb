@@ -505,7 +505,7 @@ errCatch:
     ''' Only the top-level controls are set here. Child controls follow their container's enabled
     ''' state.
     ''' </summary>
-    Public WriteOnly Property Enabled() As Boolean Implements ElnetoInterfaceEngine.IModulePropAPI.Enabled
+    Public Shadows WriteOnly Property Enabled() As Boolean Implements ElnetoInterfaceEngine.IModulePropAPI.Enabled
         Set(ByVal Value As Boolean)
 
             Dim ctl As Object
