@@ -494,9 +494,7 @@ errCatch:
     Public ReadOnly Property Dirty() As Boolean Implements ElnetoInterfaceEngine.IModulePropAPI.Dirty
         Get
 
-            Dim retVal As Boolean = m_isDirty
-
-            Return retVal
+            Return m_isDirty
 
         End Get
     End Property
